@@ -148,7 +148,7 @@ Public Class frmMain
 
         'Now output a file and print
         Dim outName As String
-        outName = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & mDefaultName & ".tif"
+        outName = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), mDefaultName & ".tif")
         fullCounter.Save(outName, System.Drawing.Imaging.ImageFormat.Tiff)
         Diagnostics.Process.Start(outName)
 
