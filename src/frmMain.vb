@@ -22,9 +22,11 @@ Public Class frmMain
         result = ofdInput.ShowDialog(Me)
 
         If result = Windows.Forms.DialogResult.OK Then
+            Dim previousBitmap As Bitmap = mCurrentBitmap
             mCurrentBitmap = New Bitmap(ofdInput.FileName)
             mDefaultName = System.IO.Path.GetFileNameWithoutExtension(ofdInput.FileName)
             picMain.Image = mCurrentBitmap
+            If previousBitmap IsNot Nothing Then previousBitmap.Dispose()
         End If
     End Sub
 
